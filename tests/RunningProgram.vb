@@ -61,7 +61,10 @@ Public NotInheritable Class RunningProgram
         Ui(Sub() control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {e}))
     End Sub
 
-    ''' <summary>Clicks a button that shows a message box; closes the box and returns its text.</summary>
+    ''' <summary>
+    ''' Clicks a button that shows a message box; closes the box and returns its text, which Mono's
+    ''' MessageBoxForm keeps in msgbox_text.
+    ''' </summary>
     Public Function Message(form As Form, button As String) As String
         Dim click = Main.BeginInvoke(Sub() CType(form.Controls(button), Button).PerformClick())
         Dim box = Until(Function() Ui(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")))

@@ -49,7 +49,7 @@ Public Class SelectorTests
             p.Click(f, "Button1")
             Assert.Equal(all.Split(" "c), p.List(f, "ListBox2"))
             Assert.Empty(p.List(f, "ListBox1"))
-            Assert.Empty(p.Disk(selector.Replace("Form4", "E").Replace("Form5", "P") & "*.off"))
+            Assert.Empty(p.Disk(all(0) & "*.off"))
         End Using
     End Sub
 
@@ -77,7 +77,7 @@ Public Class SelectorTests
             p.Click(f, "Button4")
             Assert.Equal(all.Split(" "c), p.List(f, "ListBox1"))
             Assert.Empty(p.List(f, "ListBox2"))
-            Assert.Empty(p.Disk(selector.Replace("Form4", "E").Replace("Form5", "P") & "*.bgl"))
+            Assert.Empty(p.Disk(all(0) & "*.bgl"))
         End Using
     End Sub
 
