@@ -67,9 +67,10 @@ Public Class Form4
         ListBox2.SelectionMode = SelectionMode.MultiExtended
 
         ' Files ending in ".bgl.off" are inactive dispatches and go in the left list; plain ".bgl"
-        ' files below are active and go in the right list. Both searches include subdirectories.
+        ' files below are active and go in the right list. Both searches look only in this folder,
+        ' as the renames do.
         Dim di As New IO.DirectoryInfo(CStr(directory))
-        Dim aryFi As IO.FileInfo() = di.GetFiles("E*_scenery.bgl.off", SearchOption.AllDirectories)
+        Dim aryFi As IO.FileInfo() = di.GetFiles("E*_scenery.bgl.off", SearchOption.TopDirectoryOnly)
         Dim fi As IO.FileInfo
         Dim filename As String
         Dim shortname As String
@@ -83,7 +84,7 @@ Public Class Form4
         Next
 
         Dim di2 As New IO.DirectoryInfo(CStr(directory))
-        Dim aryFi2 As IO.FileInfo() = di2.GetFiles("E*_scenery.bgl", SearchOption.AllDirectories)
+        Dim aryFi2 As IO.FileInfo() = di2.GetFiles("E*_scenery.bgl", SearchOption.TopDirectoryOnly)
         Dim fi2 As IO.FileInfo
         Dim filename2 As String
         Dim shortname2 As String

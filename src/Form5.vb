@@ -1,8 +1,8 @@
 Public Class Form5
 
     ''' <summary>
-    ''' Captured once when the form is created. The load scan searches this folder and all its
-    ''' subfolders.
+    ''' Captured once when the form is created. The load scan searches this folder only, as the
+    ''' renames do.
     ''' </summary>
     Dim directory = My.Computer.FileSystem.CurrentDirectory
     Dim flagPB As Integer = 0   'reset to 0 when BWEP pipeline map displayed outside of program.
@@ -64,7 +64,7 @@ Public Class Form5
         Dim dir As New IO.DirectoryInfo(directory)
         ' Files ending in .off are inactive. The same ID prefix is later used to find every file
         ' belonging to that dispatch.
-        For Each fil As IO.FileInfo In dir.GetFiles("P*_scenery.bgl.off", IO.SearchOption.AllDirectories)
+        For Each fil As IO.FileInfo In dir.GetFiles("P*_scenery.bgl.off", IO.SearchOption.TopDirectoryOnly)
             Dim filename As String = fil.Name
             ' The dispatch ID is the first five characters, e.g. "P123E_scenery.bgl" gives
             ' "P123E". The pattern guarantees at least 13 characters, so Substring cannot run past
@@ -73,7 +73,7 @@ Public Class Form5
             ListBox1.Items.Add(firstfive)
         Next
         Dim dir1 As New IO.DirectoryInfo(directory)
-        For Each fil1 As IO.FileInfo In dir1.GetFiles("P*_scenery.bgl", IO.SearchOption.AllDirectories)
+        For Each fil1 As IO.FileInfo In dir1.GetFiles("P*_scenery.bgl", IO.SearchOption.TopDirectoryOnly)
 
             Dim filename As String = fil1.Name
             Dim firstfive As String = filename.Substring(0, 5)

@@ -45,6 +45,9 @@ Public Class SelectorTests
     <InlineData("Form5", "P201E P202M P203S P204E")>
     Public Sub ActivateAllRenamesEveryInactiveFile(selector As String, all As String)
         Using p As New RunningProgram()
+            ' The renames reach only the current folder, so a dispatch in a subfolder is not listed.
+            Directory.CreateDirectory(Path.Combine(p.Folder, "sub"))
+            File.Create(Path.Combine(p.Folder, "sub", all(0) & "999X_scenery.bgl.off")).Dispose()
             Dim f = p.Open(selector)
             p.Click(f, "Button1")
             Assert.Equal(all.Split(" "c), p.List(f, "ListBox2"))
