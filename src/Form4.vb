@@ -37,7 +37,11 @@ Public Class Form4
         ToolTip1.Active = False
 
         Dim FS As FileStream = New FileStream("medfackmz_large.jpg", FileMode.Open, FileAccess.Read)
-        PictureBox1.Image = Image.FromStream(FS)
+        ' Shows a copy, since an image read from a stream needs that stream open for as long as it
+        ' is drawn.
+        Using map As Image = Image.FromStream(FS)
+            PictureBox1.Image = New Bitmap(map)
+        End Using
         FS.Close()
 
         Me.BackColor = Color.AntiqueWhite
@@ -343,7 +347,9 @@ Public Class Form4
         ' Restores the facilities map and resets flagPB so a click on the picture opens it full
         ' screen again.
         Dim FS As FileStream = New FileStream("medfackmz_large.jpg", FileMode.Open, FileAccess.Read)
-        PictureBox1.Image = Image.FromStream(FS)
+        Using map As Image = Image.FromStream(FS)
+            PictureBox1.Image = New Bitmap(map)
+        End Using
         FS.Close()
         Label6.Text = ""
         Label7.Visible = True

@@ -35,7 +35,11 @@ Public Class Form5
         ToolTip1.Active = False
 
         Dim fs As New System.IO.FileStream("bwep_pipeline_sections_map_progress.jpg", IO.FileMode.Open, System.IO.FileAccess.Read)
-        PictureBox1.Image = System.Drawing.Image.FromStream(fs)
+        ' Shows a copy, since an image read from a stream needs that stream open for as long as it
+        ' is drawn.
+        Using map As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+            PictureBox1.Image = New System.Drawing.Bitmap(map)
+        End Using
         fs.Close()
 
 
@@ -365,7 +369,9 @@ Public Class Form5
         PictureBox1.Image = Nothing
         PictureBox1.SizeMode = PictureBoxSizeMode.StretchImage
         Dim fs As New System.IO.FileStream("bwep_pipeline_sections_map_progress.jpg", IO.FileMode.Open, System.IO.FileAccess.Read)
-        PictureBox1.Image = System.Drawing.Image.FromStream(fs)
+        Using map As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+            PictureBox1.Image = New System.Drawing.Bitmap(map)
+        End Using
         fs.Close()
 
         Label6.Text = ""
