@@ -429,7 +429,7 @@ Public Class Form4
         End If
     End Sub
 
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         ' Only the facilities map opens full screen; while a dispatch map is shown (flagPB = 1),
         ' clicks do nothing.
         If flagPB = 0 Then

@@ -460,7 +460,7 @@ Public Class Form5
     ''' Opens the pipeline map in its associated viewer, only while flagPB is 0, meaning that map is
     ''' the one on screen.
     ''' </summary>
-    Private Sub Button14_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox1.Click
 
         If flagPB = 0 Then
             Process.Start("bwep_pipeline_sections_map_progress.jpg")
@@ -500,14 +500,14 @@ Public Class Form5
     ''' <summary>
     ''' Closing this form closes Form1 too, which ends the utility.
     ''' </summary>
-    Private Sub Form4_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub Form5_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Form1.Close()
     End Sub
 
     ''' <summary>
     ''' Hides rather than closes so FormClosing does not fire and Form1 stays open.
     ''' </summary>
-    Private Sub Button14_Click_1(sender As System.Object, e As System.EventArgs) Handles Button14.Click
+    Private Sub Button14_Click(sender As System.Object, e As System.EventArgs) Handles Button14.Click
         Me.Hide()
         Form1.Show()
 
