@@ -290,14 +290,14 @@ Public Class Form4
             PictureBox1.Image = Image.FromFile(f)
             Dim str As String
             Dim file As String
-            Dim str2 As String
+            Dim facility As String
             str = ListBox2.SelectedItem & "_*_reception.bgl"
             file = Dir(str)
             ' Characters 7 to 10 of the reception file name are shown as the facility, so
             ' "E123H_ABCD_reception.bgl" gives "ABCD". If no file matches, Dir returns "" and no
             ' facility is shown.
-            str2 = Mid(file, 7, 4)
-            Label6.Text = "Destination Medical Facility:    " & str2
+            facility = Mid(file, 7, 4)
+            Label6.Text = "Destination Medical Facility:    " & facility
             Label7.Visible = False
             ' Marks that a dispatch map is shown, so clicking the picture no longer opens the
             ' facilities map.
@@ -377,11 +377,11 @@ Public Class Form4
             PictureBox1.Image = Image.FromFile(f)
             Dim str As String
             Dim file As String
-            Dim str2 As String
+            Dim facility As String
             str = ListBox1.SelectedItem & "_*_reception.bgl.off"
             file = Dir(str)
-            str2 = Mid(file, 7, 4)
-            Label6.Text = "Destination Medical Facility:    " & str2
+            facility = Mid(file, 7, 4)
+            Label6.Text = "Destination Medical Facility:    " & facility
             Label7.Visible = False
             flagPB = 1
         End If

@@ -288,19 +288,19 @@ Public Class Form5
     Private Sub Button7_Click(sender As System.Object, e As System.EventArgs) Handles Button7.Click
 
 
-        Dim test As Integer
+        Dim item_number As Integer
 
 
-        test = ListBox2.SelectedItems.Count
+        item_number = ListBox2.SelectedItems.Count
 
-        If test = 0 Then
+        If item_number = 0 Then
             MessageBox.Show("An active dispatch has not been selected")
 
 
-        ElseIf test > 1 Then
+        ElseIf item_number > 1 Then
             MessageBox.Show("More than 1 active dispatch has been selected")
 
-        ElseIf test = 1 Then
+        ElseIf item_number = 1 Then
 
 
             Dim a As String = ListBox2.SelectedItem.ToString()
@@ -310,8 +310,8 @@ Public Class Form5
             PictureBox1.Image = System.Drawing.Image.FromFile(a)
 
             Dim path As String = String.Concat(ListBox2.SelectedItem, "_*_reception.bgl")
-            Dim flag As String = Dir(path, FileAttribute.Normal)
-            Dim stringy As String = Mid(flag, 7, 4)
+            Dim file As String = Dir(path, FileAttribute.Normal)
+            Dim facility As String = Mid(file, 7, 4)
 
             Label7.Visible = False
             ' Marks that a dispatch map now covers the pipeline map, so clicking the picture no
@@ -324,9 +324,9 @@ Public Class Form5
     End Sub
 
     Private Sub Button8_Click(sender As System.Object, e As System.EventArgs) Handles Button8.Click
-        Dim test As Integer
-        test = ListBox2.SelectedItems.Count
-        If test = 0 Then
+        Dim item_number As Integer
+        item_number = ListBox2.SelectedItems.Count
+        If item_number = 0 Then
             MessageBox.Show("An active dispatch has not been selected")
         Else
 
@@ -344,9 +344,9 @@ Public Class Form5
     End Sub
 
     Private Sub Button9_Click(sender As System.Object, e As System.EventArgs) Handles Button9.Click
-        Dim test As Integer
-        test = ListBox2.SelectedItems.Count
-        If test = 0 Then
+        Dim item_number As Integer
+        item_number = ListBox2.SelectedItems.Count
+        If item_number = 0 Then
             MessageBox.Show("An active dispatch has not been selected")
         Else
 
@@ -381,17 +381,17 @@ Public Class Form5
     End Sub
 
     Private Sub Button11_Click(sender As System.Object, e As System.EventArgs) Handles Button11.Click
-        Dim test As Integer
-        test = ListBox1.SelectedItems.Count
+        Dim item_number As Integer
+        item_number = ListBox1.SelectedItems.Count
 
-        If test = 0 Then
+        If item_number = 0 Then
             MessageBox.Show("An inactive dispatch has not been selected")
 
 
-        ElseIf test > 1 Then
+        ElseIf item_number > 1 Then
             MessageBox.Show("More than 1 inactive dispatch has been selected")
 
-        ElseIf test = 1 Then
+        ElseIf item_number = 1 Then
 
             Dim a As String = ListBox1.SelectedItem.ToString()
             a = a & "_map.jpg"
@@ -399,8 +399,8 @@ Public Class Form5
             PictureBox1.SizeMode = PictureBoxSizeMode.StretchImage     'this allows the picture to be resized to the picturebox
             PictureBox1.Image = System.Drawing.Image.FromFile(a)
             Dim path As String = String.Concat(ListBox1.SelectedItem, "_*_reception.bgl.off")
-            Dim flag As String = Dir(path, FileAttribute.Normal)
-            Dim stringy As String = Mid(flag, 7, 4)
+            Dim file As String = Dir(path, FileAttribute.Normal)
+            Dim facility As String = Mid(file, 7, 4)
             Label7.Visible = False
             flagPB = 1
 
@@ -408,9 +408,9 @@ Public Class Form5
     End Sub
 
     Private Sub Button12_Click(sender As System.Object, e As System.EventArgs) Handles Button12.Click
-        Dim test As Integer
-        test = ListBox1.SelectedItems.Count
-        If test = 0 Then
+        Dim item_number As Integer
+        item_number = ListBox1.SelectedItems.Count
+        If item_number = 0 Then
             MessageBox.Show("An inactive dispatch has not been selected")
         Else
 
@@ -426,9 +426,9 @@ Public Class Form5
     End Sub
 
     Private Sub Button13_Click(sender As System.Object, e As System.EventArgs) Handles Button13.Click
-        Dim test As Integer
-        test = ListBox1.SelectedItems.Count
-        If test = 0 Then
+        Dim item_number As Integer
+        item_number = ListBox1.SelectedItems.Count
+        If item_number = 0 Then
             MessageBox.Show("An inactive dispatch has not been selected")
         Else
 
