@@ -1,5 +1,5 @@
 ''' <summary>
-''' The refusals that the selectors' jobs rest on: a wrong selection, an empty list, and a running
+''' The refusals that the selectors' tasks rest on: a wrong selection, an empty list, and a running
 ''' simulator.
 ''' </summary>
 Public Class BranchTests

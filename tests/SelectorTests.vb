@@ -1,5 +1,5 @@
 ''' <summary>
-''' One test a job of the Medical (Form4) and BWEP (Form5) selectors, opened from Form1 as the
+''' One test for each task of the Medical (Form4) and BWEP (Form5) selectors, opened from Form1 as the
 ''' program does, on the sample add-on folder: Medical E101H and E104B active, E102B, E103H and
 ''' E105H inactive; BWEP P201E active, P202M, P203S and P204E inactive.
 ''' </summary>
