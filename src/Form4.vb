@@ -73,7 +73,7 @@ Public Class Form4
         ' Files ending in ".bgl.off" are inactive dispatches and go in the left list; plain ".bgl"
         ' files below are active and go in the right list. Both searches look only in this folder,
         ' as the renames do.
-        Dim di As New IO.DirectoryInfo(CStr(directory))
+        Dim di As New IO.DirectoryInfo(directory)
         Dim aryFi As IO.FileInfo() = di.GetFiles("E*_scenery.bgl.off", SearchOption.TopDirectoryOnly)
         Dim fi As IO.FileInfo
         Dim filename As String
@@ -87,7 +87,7 @@ Public Class Form4
             Me.ListBox1.Items.Add(shortname)
         Next
 
-        Dim di2 As New IO.DirectoryInfo(CStr(directory))
+        Dim di2 As New IO.DirectoryInfo(directory)
         Dim aryFi2 As IO.FileInfo() = di2.GetFiles("E*_scenery.bgl", SearchOption.TopDirectoryOnly)
         Dim fi2 As IO.FileInfo
         Dim filename2 As String
